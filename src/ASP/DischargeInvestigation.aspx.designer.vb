@@ -8,6 +8,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class emr_dischargeinvestigation_aspx
         Inherits Global.EMR_DischargeInvestigation
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
@@ -345,7 +346,7 @@ Namespace ASP
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control9))
             panel.ID = "UpdatePanel1"
             panel.UpdateMode = UpdatePanelUpdateMode.Conditional
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width:100%")
+            If TypeOf CObj(panel) Is IAttributeAccessor Then CType(CObj(panel), IAttributeAccessor).SetAttribute("style", "width:100%")
             Return panel
         End Function
 
@@ -836,7 +837,7 @@ Namespace ASP
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control10))
             panel.ID = "updPanel1"
             panel.UpdateMode = UpdatePanelUpdateMode.Conditional
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width:100%;box-sizing:border-box")
+            If TypeOf CObj(panel) Is IAttributeAccessor Then CType(CObj(panel), IAttributeAccessor).SetAttribute("style", "width:100%;box-sizing:border-box")
             Me.__BuildControl__control35(panel.Triggers)
             Return panel
         End Function
