@@ -214,7 +214,7 @@ Inherits System.Web.UI.Page
         End If
     End Sub
     Private Sub RunScript(ByVal Script As String)
-        System.Web.UI.ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss"), Script, True)
+        System.Web.UI.ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), Guid.NewGuid().ToString(), Script, True)
     End Sub
     Protected Sub btnClear_ServerClick(sender As Object, e As EventArgs) Handles btnClear.ServerClick
         Dim dtSearch As System.Data.DataTable = New System.Data.DataTable
