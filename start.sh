@@ -33,7 +33,7 @@ setsid fastcgi-mono-server4 /applications=/:"$PWD/src" /socket=tcp:127.0.0.1:900
 echo $! > run/fastcgi.pid
 nginx -p "$PWD/" -c "$PWD/deploy/nginx.conf"
 for _ in $(seq 60); do
-    [ "$(curl -s -o /dev/null -w '%{http_code}' http://127.0.0.1:8080/SignIn.aspx)" = 200 ] && break
+    curl -sf -o /dev/null http://127.0.0.1:8080/SignIn.aspx && break
     sleep 1
 done
 echo "Serving http://127.0.0.1:8080/EMR/DischargeInvestigation.aspx"
