@@ -1,7 +1,7 @@
 Namespace Cylaza.Mediware.CAS.Core
     ' Data access over the EMR connection string; parameters are named p0, p1, ... in the order given.
     Friend Module Db
-        ' The lab result columns that the investigation lists bind, and the saved investigation columns.
+        ' The lab result columns that the lists bind, the columns of a saved investigation, and the match of a saved investigation s to its result r.
         Public Const ResultColumns As String = "r.pdc_desc, r.subdesc, r.bmc_slno, r.bmc_cnt, r.pd_code, r.tsc_pdcodesub, r.tgn_no, r.pdc_reptype, r.pg_code, r.pdn_order, r.pgc_desc, r.pgc_desc_testgroup, r.pg_code_testgroup, r.bmd_coll, r.testtype"
         Public Const InvestigationColumns As String = "bmc_slno, bmc_cnt, pd_code, tsc_pdcodesub, tgn_no, pdc_reptype, pg_code, pgc_desc, pgc_desc_testgroup, pg_code_testgroup, bmd_coll, pdn_order, testtype"
         Public Const SameResult As String = "s.bmc_slno = r.bmc_slno AND s.bmc_cnt = r.bmc_cnt AND s.pd_code = r.pd_code AND s.tsc_pdcodesub = r.tsc_pdcodesub"
