@@ -100,6 +100,7 @@ Public Class InpatientTests
         browser.Open(query)
         browser.PostBack("btnApprove", browser.Field("HB", "chk"), "on", browser.Field("HB", "chkImp"), "on", browser.Field("WBC", "chk"), "on")
         Assert.Contains("ShowSuccess();", browser.Html)
+        Assert.Contains("$('#btnSearch').click();", browser.Html)
         Assert.Equal("HB:Y WBC:N", Saved())
         browser.Open(query)
         Assert.Equal("HB:SI WBC:S CRP", browser.Rows())
