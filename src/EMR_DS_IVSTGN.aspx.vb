@@ -62,6 +62,7 @@ Inherits System.Web.UI.Page
         Catch ex As Exception
             Dim lx As New GenFunction()
             lx.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','" + HttpUtility.JavaScriptStringEncode(ex.Message) + "');")
         Finally
         End Try
     End Sub
@@ -144,6 +145,7 @@ Inherits System.Web.UI.Page
         Catch ex As Exception
             Dim lx As New GenFunction()
             lx.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','" + HttpUtility.JavaScriptStringEncode(ex.Message) + "');")
             Return False
         End Try
     End Function
