@@ -346,7 +346,7 @@ Namespace ASP
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control9))
             panel.ID = "UpdatePanel1"
             panel.UpdateMode = UpdatePanelUpdateMode.Conditional
-            If TypeOf CObj(panel) Is IAttributeAccessor Then CType(CObj(panel), IAttributeAccessor).SetAttribute("style", "width:100%")
+            If TypeOf panel Is IAttributeAccessor Then CType(panel, IAttributeAccessor).SetAttribute("style", "width:100%")
             Return panel
         End Function
 
@@ -837,7 +837,7 @@ Namespace ASP
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control10))
             panel.ID = "updPanel1"
             panel.UpdateMode = UpdatePanelUpdateMode.Conditional
-            If TypeOf CObj(panel) Is IAttributeAccessor Then CType(CObj(panel), IAttributeAccessor).SetAttribute("style", "width:100%;box-sizing:border-box")
+            If TypeOf panel Is IAttributeAccessor Then CType(panel, IAttributeAccessor).SetAttribute("style", "width:100%;box-sizing:border-box")
             Me.__BuildControl__control35(panel.Triggers)
             Return panel
         End Function
