@@ -30,7 +30,7 @@ Inherits System.Web.UI.Page
             End If
             If Not IsPostBack Then
                 fn.CheckSession()
-                Dim _dsResult As Boolean = DsBLL.UpdateTrslno(Request("TrSlno"), Request("IpNo"), Request("DoCode"))
+                DsBLL.UpdateTrslno(Request("TrSlno"), Request("IpNo"), Request("DoCode"))
                 txtFromDate.Value = DateTime.Today.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 TxtToDate.Value = DateTime.Today.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 If Request("OPIP") = "OP" Then
@@ -68,8 +68,7 @@ Inherits System.Web.UI.Page
     End Sub
     Protected Sub btnDSUser_ServerClick(sender As Object, e As EventArgs) Handles btnDSUser.ServerClick
         Dim Ds As New IPDischargeBLL
-        Dim dtAco As New DataTable
-        dtAco = Ds.CheckDSOpenUser(Request("Pt_No"), Request("IPNO"), Request("CvSlno"), "C")
+        Ds.CheckDSOpenUser(Request("Pt_No"), Request("IPNO"), Request("CvSlno"), "C")
     End Sub
     Private Function LoadDischagrgeInvestigation(Optional ByVal _dsslno As String = "") As Boolean
         Dim dtSearch As System.Data.DataTable = New System.Data.DataTable
@@ -83,7 +82,6 @@ Inherits System.Web.UI.Page
             rptProcReq.DataBind()
             For iRowCount As Integer = 0 To rptProcReq.Items.Count - 1
                 ChkCount = ChkCount + 1
-                Dim dto As IPDischargeInvgstDto = New IPDischargeInvgstDto
                 If Not IsDBNull(dtSearch.Rows(iRowCount).Item("SavedPdcode")) Then
                     CType(rptProcReq.Items(iRowCount).FindControl("chk"), HtmlInputCheckBox).Checked = True
                     chkFlag = chkFlag + 1
@@ -125,9 +123,6 @@ Inherits System.Web.UI.Page
     Private Function LoadVisitSummInvestigation() As Boolean
         Dim dt As New DataTable
         Dim VsBLL As New OpVisitSummaryBLL
-        Dim Countinve As Integer = 0
-        Dim chkFlag As Integer = 0
-        Dim cnt As Integer = 0
         Dim Gf As New GenFunction
         Try
             Dim _frmDate As Date
@@ -173,7 +168,6 @@ Inherits System.Web.UI.Page
 
             For iRowCount As Integer = 0 To rptProcReq.Items.Count - 1
                 ChkCount = ChkCount + 1
-                Dim dto As IPDischargeInvgstDto = New IPDischargeInvgstDto
 
                 If Not IsDBNull(dtSearch.Rows(iRowCount).Item("SavedPdcode")) Then
                     CType(rptProcReq.Items(iRowCount).FindControl("chk"), HtmlInputCheckBox).Checked = True
@@ -221,9 +215,6 @@ Inherits System.Web.UI.Page
     Protected Sub btnClear_ServerClick(sender As Object, e As EventArgs) Handles btnClear.ServerClick
         Dim dtSearch As System.Data.DataTable = New System.Data.DataTable
         Dim bllNR As IPDischargeBLL = New IPDischargeBLL
-        Dim c As Integer = 0
-        Dim chkFlag As Integer = 0
-        Dim ChkCount As Integer = 0
         dtSearch = bllNR.GetDischargeInvestigation("", "", "C", DateTime.MinValue, DateTime.MinValue, Request("DoCode"), "")
         rptProcReq.DataSource = dtSearch
         rptProcReq.DataBind()
@@ -232,13 +223,8 @@ Inherits System.Web.UI.Page
     Private Function SaveDischargeInvgst() As Boolean
         Try
             Dim itemsIvgst As New List(Of IPDischargeInvgstDto)
-            Dim ListItemsMultiDosage As New List(Of MultiDosage)
-            Dim dto As New IPPrescriptionDto
-            Dim rxBll As New IPPrescriptionBLL
-            Dim consult As New IPConsultDto
             Dim gf As New GenFunction
             Dim dtDs As New DataTable
-            Dim dtAdinfo As New DataTable
             Dim dtAddis As New DataTable
             Dim mastdto As New DischargeDiagnosisMastDto
             Dim DsBLL As New DischargeDiagnosisBLL
@@ -261,7 +247,6 @@ Inherits System.Web.UI.Page
             With mastdto
                 .DO_CODE = Request("DoCode")
                 .IPD_date = _dtAdmitTime
-                Dim _dtNow As DateTime = DateTime.Now
                 .IPD_disc = _dtDisTime
                 .IPNO = Request("IPNo")
                 .PT_NO = Request("Pt_No")
@@ -327,7 +312,6 @@ Inherits System.Web.UI.Page
     Private Function SaveVisitSummInvgst() As Boolean
         Dim itemsIvgst As New List(Of IPDischargeInvgstDto)
         Dim gf As New GenFunction
-        Dim dt As New DataTable
         Dim opVsBll As New OpVisitSummaryBLL
         Try
             For iRowCount As Integer = 0 To rptProcReq.Items.Count - 1
