@@ -43,7 +43,7 @@ Inherits System.Web.UI.Page
                     LoadVisitSummInvestigation()
                     Exit Sub
                 Else
-                    LoadDischagrgeInvestigation(hdnDsslno.Value)
+                    LoadDischargeInvestigation(hdnDsslno.Value)
                 End If
             End If
             If Request("OPIP") = "OP" Then
@@ -70,7 +70,7 @@ Inherits System.Web.UI.Page
         Dim Ds As New IPDischargeBLL
         Ds.CheckDSOpenUser(Request("Pt_No"), Request("IPNO"), Request("CvSlno"), "C")
     End Sub
-    Private Function LoadDischagrgeInvestigation(Optional ByVal _dsslno As String = "") As Boolean
+    Private Function LoadDischargeInvestigation(Optional ByVal _dsslno As String = "") As Boolean
         Dim dtSearch As System.Data.DataTable = New System.Data.DataTable
         Dim bllNR As IPDischargeBLL = New IPDischargeBLL
         Dim c As Integer = 0
